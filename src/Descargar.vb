@@ -33,11 +33,10 @@ Public Class Descargar
             ColumnHeader4.Text = "Status"
             ColumnHeader4.Width = 212
 
-            ' Swaps the designer headers for English ones in the same order, so each row's name,
-            ' type and status stay under matching columns.
-            DownloadManager.ListView1.Columns.Remove(DownloadManager.ColumnHeader1)
-            DownloadManager.ListView1.Columns.Remove(DownloadManager.ColumnHeader4)
-            DownloadManager.ListView1.Columns.Remove(DownloadManager.ColumnHeader2)
+            ' Swaps the headers in place (the designer's, or English ones from an earlier download)
+            ' for English ones in the same order, so each row's name, type and status stay under
+            ' matching columns.
+            DownloadManager.ListView1.Columns.Clear()
 
             DownloadManager.ListView1.Columns.AddRange(New ColumnHeader() {ColumnHeader1, ColumnHeader2, ColumnHeader4})
         End If

@@ -184,6 +184,18 @@ Public Class FormYoutube
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        Try
+            Dim videoUrl As String = TreeView1.SelectedNode.Tag.ToString()
+            Dim SaveFileDialog1 As New SaveFileDialog
+            If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            whereToSave = SaveFileDialog1.FileName
+            ' DownloadManager.Download saves to the full file path kept in this value.
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Calveno.M\WinWeb Browser", "GuardarDescargas", whereToSave)
+            Descargar.Label2.Text = videoUrl
+            Descargar.Show()
+        Catch ex As Exception
+            MsgBox("WinWeb Youtube Videos ERROR: " & ex.Message & vbCr, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
