@@ -15,12 +15,13 @@ Public Class FormYoutube
     Private Sub GetYoutubeFeed(ByVal vsearch As String, ByVal vtype As String)
 
 
+        Dim YReader As XmlTextReader = Nothing
         Try
             Dim vlfeed As String
             vlfeed = "http://gdata.youtube.com/feeds/api/"
 
             If vtype = "search" Then
-                vlfeed &= "videos?vq=" & vsearch.Replace(" ", "+") & "&"
+                vlfeed &= "videos?vq=" & System.Net.WebUtility.UrlEncode(vsearch) & "&"
             ElseIf vtype = "catsearch" Then
                 ' Spaces become category path segments. For example, "Music Rock" gives
                 ' videos/-/Music/Rock?.
@@ -33,7 +34,7 @@ Public Class FormYoutube
             ' Every branch above ends in ? or &, so paging parameters append cleanly. Only the
             ' first 25 results are read. For example, "a b" gives
             ' videos?vq=a+b&start-index=1&max-results=25.
-            Dim YReader As XmlTextReader = New XmlTextReader(vlfeed & "start-index=1&max-results=25")
+            YReader = New XmlTextReader(vlfeed & "start-index=1&max-results=25")
             YReader.WhitespaceHandling = WhitespaceHandling.None
             YReader.DtdProcessing = DtdProcessing.Ignore
 
@@ -50,8 +51,8 @@ Public Class FormYoutube
                 If raiz = "media:content" Then
                     If yReaderState.GetAttribute("type") = "application/x-shockwave-flash" Then Url = yReaderState.GetAttribute("url")
                 ElseIf raiz = "media:title" Then
-                    Titulo = yReaderState.ReadElementString
-                    URLVideoHttp = yReaderState.ReadElementString
+                    ' ReadString stops on the title's end tag, so the next Read reaches the element after it.
+                    Titulo = yReaderState.ReadString
 
                 End If
 
@@ -75,6 +76,8 @@ Public Class FormYoutube
 
         Catch ex As Exception
             MsgBox("WinWeb Youtube Videos ERROR: " & ex.Message & vbCr, MsgBoxStyle.Critical)
+        Finally
+            If YReader IsNot Nothing Then YReader.Close()
         End Try
 
     End Sub

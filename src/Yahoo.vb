@@ -255,6 +255,6 @@ Public Class Yahoo
     End Function
     Private Function ConvertMilesToKilometers(ByVal Miles As String) As Double
         ' 1.609344 is the exact number of kilometres in a mile, so 10 becomes 16.09344.
-        Return Convert.ToDouble(Miles) * 1.609344
+        Return Convert.ToDouble(Miles, Globalization.CultureInfo.InvariantCulture) * 1.609344
     End Function
 End Class

@@ -33,10 +33,13 @@ Friend Module StandIn
     ''' </summary>
     Public Function Answering(ByVal action As Action, Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim messages As New List(Of String)
+        Dim seen As New List(Of Form)
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                    ' Mono's file dialog deadlocks when closed while it still draws the folder's image thumbnails: answer a tick later.
+                    If Not seen.Contains(dialog) Then seen.Add(dialog) : Continue For
                     Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     If text IsNot Nothing Then messages.Add(CStr(text.GetValue(dialog)))
                     If text IsNot Nothing OrElse fileName Is Nothing Then

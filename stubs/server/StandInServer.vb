@@ -106,10 +106,10 @@ Public Module StandInServer
                            <id>http://gdata.youtube.com/feeds/api/videos/<%= v(0) %></id>
                            <title type="text"><%= v(1) %></title>
                            <media:group>
-                               <media:title type="plain"><%= v(1) %></media:title>
                                <media:description type="plain"><%= v(4) %></media:description>
                                <media:keywords><%= v(2) %></media:keywords>
                                <media:category><%= v(3) %></media:category>
+                               <media:title type="plain"><%= v(1) %></media:title>
                                <media:content url=<%= "http://www.youtube.com/v/" & v(0) & "?f=videos&app=youtube_gdata" %> type="application/x-shockwave-flash"/>
                                <media:player url=<%= "http://www.youtube.com/watch?v=" & v(0) %>/>
                            </media:group>
