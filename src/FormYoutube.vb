@@ -3,7 +3,6 @@ Imports System.Data.OleDb
 
 Public Class FormYoutube
 
-    Private URLVideoHttp As String
     Private swffile As String
     Private whereToSave As String
 
@@ -38,7 +37,6 @@ Public Class FormYoutube
             YReader.WhitespaceHandling = WhitespaceHandling.None
             YReader.DtdProcessing = DtdProcessing.Ignore
 
-            Dim yReaderState As XmlTextReader = YReader
             Dim raiz, Titulo, Url As String
 
             ' If reading fails partway, the nodes added so far stay in the tree.
@@ -46,13 +44,13 @@ Public Class FormYoutube
 
             Titulo = "" : Url = ""
 
-            Do While (yReaderState.Read())
-                raiz = yReaderState.Name
+            Do While (YReader.Read())
+                raiz = YReader.Name
                 If raiz = "media:content" Then
-                    If yReaderState.GetAttribute("type") = "application/x-shockwave-flash" Then Url = yReaderState.GetAttribute("url")
+                    If YReader.GetAttribute("type") = "application/x-shockwave-flash" Then Url = YReader.GetAttribute("url")
                 ElseIf raiz = "media:title" Then
                     ' ReadString stops on the title's end tag, so the next Read reaches the element after it.
-                    Titulo = yReaderState.ReadString
+                    Titulo = YReader.ReadString
 
                 End If
 
@@ -67,8 +65,6 @@ Public Class FormYoutube
                 End If
 
             Loop
-
-            yReaderState.Close()
 
             TreeView1.Sort()
 
