@@ -10,12 +10,10 @@ Public Class DownloadManager
     Public Sub Download(ByVal URL As String)
         Try
             Dim WC As New System.Net.WebClient
-            WC = New Net.WebClient()
-            Dim Link As String = URL
 
             ' The registry value is the full target file path. A missing key or empty value makes
             ' DownloadFile throw, which lands in the Catch.
-            WC.DownloadFile(New Uri(Link), CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Calveno.M\WinWeb Browser", "GuardarDescargas", "")))
+            WC.DownloadFile(New Uri(URL), CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Calveno.M\WinWeb Browser", "GuardarDescargas", "")))
 
             Dim ListViewItem1 As System.Windows.Forms.ListViewItem
 
