@@ -107,117 +107,117 @@ Public Class Yahoo
             ' The whole page is decoded as UTF-8 once, and every search below runs over this one
             ' string.
             _response = System.Text.Encoding.UTF8.GetString(_client.DownloadData(_url))
-            Dim index, lenght As Integer
+            Dim index, endIndex As Integer
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Current conditions as of"
             index = _response.IndexOf(_search)
             ' Adding 3, the length of "LKT", makes the text run from the marker through the time
             ' zone, so both are included.
-            lenght = _response.IndexOf("LKT") + 3
-            _condition = _response.Substring(index, lenght - index)
+            endIndex = _response.IndexOf("LKT") + 3
+            _condition = _response.Substring(index, endIndex - index)
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "yw-cond"
             ' Adding 9 skips the 7 characters of "yw-cond" plus 2 more before the value starts.
             index = _response.IndexOf(_search) + 9
-            lenght = _response.IndexOf("</", index)
-            _typevalue = _response.Substring(index, lenght - index)
+            endIndex = _response.IndexOf("</", index)
+            _typevalue = _response.Substring(index, endIndex - index)
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Feels Like"
             index = _response.IndexOf(_search) + 20
-            lenght = _response.IndexOf("&d", index)
-            _feedslike = FahrenheitToCelsius(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("&d", index)
+            _feedslike = FahrenheitToCelsius(_response.Substring(index, endIndex - index).Trim())
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Barometer"
             index = _response.IndexOf(_search) + 1
             _search = String.Empty : _search = ";"
             index = _response.IndexOf(_search, index) + 3
-            lenght = _response.IndexOf("</", index)
-            _barometer = _response.Substring(index, lenght - index)
+            endIndex = _response.IndexOf("</", index)
+            _barometer = _response.Substring(index, endIndex - index)
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Humidity"
             index = _response.IndexOf(_search) + 18
-            lenght = _response.IndexOf("%", index)
-            _humidity = _response.Substring(index, lenght - index).Trim()
+            endIndex = _response.IndexOf("%", index)
+            _humidity = _response.Substring(index, endIndex - index).Trim()
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "<p>High:"
             index = _response.IndexOf(_search) + 9
             ' "&#" begins the degree entity, so the number ends just before it.
-            lenght = _response.IndexOf("&#", index)
-            _high = FahrenheitToCelsius(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("&#", index)
+            _high = FahrenheitToCelsius(_response.Substring(index, endIndex - index).Trim())
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "; Low:"
             ' This searches from the page start, not from the High match, so it takes the first ";
             ' Low:" anywhere.
             index = _response.IndexOf(_search) + 7
-            lenght = _response.IndexOf("&#", index)
-            _low = FahrenheitToCelsius(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("&#", index)
+            _low = FahrenheitToCelsius(_response.Substring(index, endIndex - index).Trim())
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Visibility"
             index = _response.IndexOf(_search) + 20
-            lenght = _response.IndexOf("mi", index)
-            _visibility = ConvertMilesToKilometers(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("mi", index)
+            _visibility = ConvertMilesToKilometers(_response.Substring(index, endIndex - index).Trim())
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Dewpoint"
             index = _response.IndexOf(_search) + 18
-            lenght = _response.IndexOf("&#", index)
-            _dewpoint = FahrenheitToCelsius(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("&#", index)
+            _dewpoint = FahrenheitToCelsius(_response.Substring(index, endIndex - index).Trim())
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Wind:"
             index = _response.IndexOf(_search) + 1
             _search = String.Empty : _search = " "
             ' Speed runs from the first space after "Wind:" up to "mph". The leading space is left
             ' in, and the number parse accepts it.
             index = _response.IndexOf(_search, index)
-            lenght = _response.IndexOf("mph", index)
-            Dim _s As Double = ConvertMilesToKilometers(_response.Substring(index, lenght - index))
-            index = 0 : lenght = 0
+            endIndex = _response.IndexOf("mph", index)
+            Dim windSpeed As Double = ConvertMilesToKilometers(_response.Substring(index, endIndex - index))
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Wind:"
             ' A second pass reads the direction text, between "d>" and the next space. For 10 mph,
             ' 10 * 1.609344 = 16.09344, and the result ends in " 16.09 km/h".
             index = _response.IndexOf(_search) + 1
             _search = String.Empty : _search = "d>"
             index = _response.IndexOf(_search, index) + 2
-            lenght = _response.IndexOf(" ", index)
-            _wind = _response.Substring(index, lenght - index) + " " + _s.ToString("0.00") + " km/h"
+            endIndex = _response.IndexOf(" ", index)
+            _wind = _response.Substring(index, endIndex - index) + " " + windSpeed.ToString("0.00") + " km/h"
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Sunrise"
             index = _response.IndexOf(_search) + 17
-            lenght = _response.IndexOf("</", index)
-            _sunrise = _response.Substring(index, lenght - index).Trim()
+            endIndex = _response.IndexOf("</", index)
+            _sunrise = _response.Substring(index, endIndex - index).Trim()
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "Sunset"
             index = _response.IndexOf(_search) + 16
-            lenght = _response.IndexOf("</", index)
-            _sunset = _response.Substring(index, lenght - index).Trim()
+            endIndex = _response.IndexOf("</", index)
+            _sunset = _response.Substring(index, endIndex - index).Trim()
 
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "yw-temp"
             index = _response.IndexOf(_search) + 9
-            lenght = _response.IndexOf("&#", index)
-            _temprature = FahrenheitToCelsius(_response.Substring(index, lenght - index).Trim())
+            endIndex = _response.IndexOf("&#", index)
+            _temprature = FahrenheitToCelsius(_response.Substring(index, endIndex - index).Trim())
 
 
-            index = 0 : lenght = 0
+            index = 0 : endIndex = 0
             _search = String.Empty : _search = "background:url"
             index = _response.IndexOf(_search) + 15
             _search = String.Empty : _search = "http"
             ' The icon URL runs from the first "http" after "background:url" through "png".
             index = _response.IndexOf(_search, index)
-            lenght = _response.IndexOf("png", index) + 3
-            _imageurl = _response.Substring(index, lenght - index).Trim()
+            endIndex = _response.IndexOf("png", index) + 3
+            _imageurl = _response.Substring(index, endIndex - index).Trim()
 
             Application.DoEvents()
 
