@@ -21,7 +21,7 @@ Public Class Yahoo
     Private _low As Double = 0.0D
     Private _visibility As Double = 0.0D
     Private _dewpoint As Double = 0.0D
-    Private _wind As String = 0.0R
+    Private _wind As String = "0"
     Private _sunrise As String = String.Empty
     Private _sunset As String = String.Empty
     Private _temprature As Double = 0.0D
@@ -221,15 +221,10 @@ Public Class Yahoo
 
             Application.DoEvents()
 
-            Dim _stream As System.IO.MemoryStream = Nothing
             ' This must come before Finally, which disposes the client.
-            _stream = New System.IO.MemoryStream(_client.DownloadData(_imageurl))
-
-
-
             ' Fields are overwritten one by one, so a failure partway leaves new values mixed with
             ' those from the previous call.
-            _memstream = _stream
+            _memstream = New System.IO.MemoryStream(_client.DownloadData(_imageurl))
 
           
         Catch ex As Exception
